@@ -1,0 +1,26 @@
+Option Explicit On
+Option Strict Off
+''' <summary>
+''' Shared state for every row. The form reference starts as Nothing and must be set before any row
+''' is clicked, because rows call back through it.
+''' </summary>
+Module modVBTextCopyTool1
+    '////////////////////////////////////////////////////////////////////////////////
+    'テキストコピーツール
+    '////////////////////////////////////////////////////////////////////////////////
+    '***デファインの宣言***
+    '定数の宣言
+    Friend Const  g_cnsProgID As String = "VBTextCopyTool1"
+    Friend Const  g_cnsProgTitle As String = "テキストコピーツール"
+    Friend Const  g_cnsNo As String = "No."
+    '構造体の宣言(Type)
+    Friend Structure g_typCopyMethod
+        Public Title As String
+        Public Body As String
+    End Structure
+    '***変数の宣言***
+    Friend g_tblCopyMethod() As g_typCopyMethod    'テキストコピーツールのデータ配列
+    '***オブジェクトの宣言***
+    Friend g_frmVBTextCopyTool1 as frmVBTextCopyTool1 = Nothing             'テキストコピーツールフォーム
+    Friend MessageBox2 As New clsMessageBox2R
+End Module
