@@ -22,5 +22,13 @@ Module modVBTextCopyTool1
     Friend g_tblCopyMethod() As g_typCopyMethod    'テキストコピーツールのデータ配列
     '***オブジェクトの宣言***
     Friend g_frmVBTextCopyTool1 as frmVBTextCopyTool1 = Nothing             'テキストコピーツールフォーム
-    Friend MessageBox2 As New clsMessageBox2R
+    Friend MessageBox2 As New clsMessageBox2
+
+    ''' <summary>
+    ''' Adds strText to strMessage on a line of its own.
+    ''' </summary>
+    Friend Sub GP_AppendMessage(ByRef strMessage As String, ByVal strText As String)
+        If strMessage.Length <> 0 Then strMessage &= vbCrLf
+        strMessage &= strText
+    End Sub
 End Module
