@@ -7,6 +7,7 @@ Friend Class clsCheckNotUpdate3
     Private WithEvents g_objForm As Form
     Private g_blnNotUpdate As Boolean = False
     Private g_blnFatalError As Boolean = False
+    Private g_blnRefused As Boolean = False
 
     Friend Sub New(ByVal objForm As Form, ByVal objOmitDoubleClick As clsOmitDoubleClick2, ByVal objOption As Object)
         g_objForm = objForm
@@ -29,11 +30,16 @@ Friend Class clsCheckNotUpdate3
     Private Sub g_objForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles g_objForm.FormClosing
         If g_blnFatalError = True OrElse g_blnNotUpdate = False Then Exit Sub
 
-        If MessageBox2.DialogShow(g_objForm, "入力途中の内容は更新されませんがこのまま閉じますか？", g_objForm.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
-            g_blnNotUpdate = False
-        Else
-            e.Cancel = True
+        ' A Cancel button asks to close twice (its DialogResult, then its Close): a No answers both.
+        If g_blnRefused = False Then
+            If MessageBox2.DialogShow(g_objForm, "入力途中の内容は更新されませんがこのまま進めますか？", g_objForm.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
+                g_blnNotUpdate = False
+                Exit Sub
+            End If
+            g_blnRefused = True
+            g_objForm.BeginInvoke(New MethodInvoker(Sub() g_blnRefused = False))
         End If
+        e.Cancel = True
     End Sub
 
     Friend Property NotUpdate() As Boolean

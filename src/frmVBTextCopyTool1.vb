@@ -667,7 +667,7 @@ Public Class frmVBTextCopyTool1
         Me.g_objUserControl(Me.g_IdxCopied).ChangeColor(True)
         ' The number is shown 1-based with at least two digits: index 4 gives "(05)", and index 99
         ' gives "(100)".
-        Me.STS_GUIDE.Text = "(" & (intIx + 1).ToString("00") & ")" & "「 " & strTitle & "」の内容をコピーしました。"
+        Me.STS_GUIDE.Text = "(" & (intIx + 1).ToString("00") & ")" & "「" & strTitle & "」の内容をコピーしました。"
         ' Stopping first restarts the full 3-second interval on every copy.
         If Me.Timer1.Enabled = True Then Me.Timer1.Stop()
         Me.Timer1.Start()

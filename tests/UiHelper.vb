@@ -48,18 +48,63 @@ Friend Module UiHelper
     End Sub
 
     ''' <summary>
-    ''' Runs objAction on the next dialog of type T once it has been shown for a moment.
+    ''' Saves entries for slots 0, 1, ... (title, body, title, body, ...), as a close does.
+    ''' </summary>
+    Friend Sub SaveEntries(ByVal ParamArray strTexts() As String)
+        With Global.VBTextCopyTool1.My.MySettings.Default
+            .Title = New Specialized.StringCollection
+            .Body = New Specialized.StringCollection
+            For intCount As Integer = 0 To strTexts.GetUpperBound(0) Step 2
+                .Title.Add(strTexts(intCount))
+                .Body.Add(strTexts(intCount + 1))
+            Next
+            .Save()
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' The rows of the main form, slot 0 first.
+    ''' </summary>
+    Friend Function Rows(ByVal objForm As frmVBTextCopyTool1) As List(Of ucnVBTextCopyTool1)
+        Return objForm.SplitContainer1.Panel2.Controls.OfType(Of ucnVBTextCopyTool1)().ToList()
+    End Function
+
+    ''' <summary>
+    ''' Runs objAction on the next dialog of type T once it has been shown for a moment; gives up
+    ''' after 10 seconds.
     ''' </summary>
     Friend Sub OnDialog(Of T As Form)(ByVal objAction As Action(Of T))
+        OnForm(Function(objForm) TypeOf objForm Is T, Sub(objForm) objAction(CType(objForm, T)))
+    End Sub
+
+    Private Sub OnForm(ByVal objMatch As Func(Of Form, Boolean), ByVal objAction As Action(Of Form))
         Dim objTimer As New Timer With {.Interval = 250}
+        Dim objWatch As Stopwatch = Stopwatch.StartNew()
         AddHandler objTimer.Tick, Sub()
-                                      Dim objFound As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                      Dim objFound As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso objMatch(f))
+                                      If objWatch.ElapsedMilliseconds > 10000 Then objTimer.Dispose()
                                       If objFound Is Nothing Then Exit Sub
                                       objTimer.Dispose()
                                       Pump(100)
                                       objAction(objFound)
                                   End Sub
         objTimer.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next save or open file dialog with strFilename (Nothing cancels it).
+    ''' </summary>
+    Friend Sub AnswerFileDialog(ByVal strFilename As String)
+        OnForm(Function(objForm) objForm.GetType().Name = "DialogForm",
+               Sub(objForm)
+                   Dim objButtons = objForm.Controls.OfType(Of Button)()
+                   If strFilename Is Nothing Then
+                       objButtons.First(Function(b) b.Text = "Cancel").PerformClick()
+                   Else
+                       objForm.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strFilename
+                       objButtons.First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                   End If
+               End Sub)
     End Sub
 
     ''' <summary>
