@@ -6,13 +6,15 @@
 ''' </summary>
 Friend Module UiHelper
     ''' <summary>
-    ''' Handles the UI thread's messages for a while. Waiting longer than the double-click time
-    ''' lets the next click count as a new one.
+    ''' Handles the UI thread's messages for a while, and raises Idle as a message loop does once
+    ''' they are handled. Waiting longer than the double-click time lets the next click count as a
+    ''' new one.
     ''' </summary>
     Friend Sub Pump(Optional ByVal intMilliseconds As Integer = 600)
         Dim objWatch As Stopwatch = Stopwatch.StartNew()
         Do
             Application.DoEvents()
+            Application.RaiseIdle(EventArgs.Empty)
             Threading.Thread.Sleep(10)
         Loop While objWatch.ElapsedMilliseconds < intMilliseconds
     End Sub
@@ -21,6 +23,9 @@ Friend Module UiHelper
     ''' Starts the main form from the saved settings, as My.Application does on a start.
     ''' </summary>
     Friend Function StartMainForm() As frmVBTextCopyTool1
+        ' Answers that an earlier test left waiting are dropped.
+        g_objWaiting.ForEach(Sub(objTimer) objTimer.Dispose())
+        g_objWaiting.Clear()
         Global.VBTextCopyTool1.My.MySettings.Default.Reload()
         Dim objForm As New frmVBTextCopyTool1
         objForm.Show()
@@ -29,14 +34,14 @@ Friend Module UiHelper
     End Function
 
     ''' <summary>
-    ''' Empties the saved settings, as on a first start.
+    ''' Empties the saved settings, as on a first start, with an export folder of its own.
     ''' </summary>
     Friend Sub ClearSettings()
         With Global.VBTextCopyTool1.My.MySettings.Default
             .ItemMax = 0
             .Title = Nothing
             .Body = Nothing
-            .ImportExportDir = IO.Path.Combine(IO.Path.GetTempPath(), "VBTextCopyTool1.Tests")
+            .ImportExportDir = IO.Path.Combine(IO.Path.GetTempPath(), "VBTextCopyTool1.Tests", Guid.NewGuid().ToString("N"))
             .FormLocation1 = Point.Empty
             .FormSize1 = Size.Empty
             .FormLocation2 = Point.Empty
@@ -77,8 +82,11 @@ Friend Module UiHelper
         OnForm(Function(objForm) TypeOf objForm Is T, Sub(objForm) objAction(CType(objForm, T)))
     End Sub
 
+    Private ReadOnly g_objWaiting As New List(Of Timer)
+
     Private Sub OnForm(ByVal objMatch As Func(Of Form, Boolean), ByVal objAction As Action(Of Form))
         Dim objTimer As New Timer With {.Interval = 250}
+        g_objWaiting.Add(objTimer)
         Dim objWatch As Stopwatch = Stopwatch.StartNew()
         AddHandler objTimer.Tick, Sub()
                                       Dim objFound As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso objMatch(f))
@@ -92,18 +100,15 @@ Friend Module UiHelper
     End Sub
 
     ''' <summary>
-    ''' Answers the next save or open file dialog with strFilename (Nothing cancels it).
+    ''' Answers the next save or open file dialog, open in strFilename's folder, with its name, then the message box that
+    ''' follows, whose text is added to objMessages.
     ''' </summary>
-    Friend Sub AnswerFileDialog(ByVal strFilename As String)
+    Friend Sub AnswerFileDialog(ByVal strFilename As String, Optional ByVal objMessages As List(Of String) = Nothing)
         OnForm(Function(objForm) objForm.GetType().Name = "DialogForm",
                Sub(objForm)
-                   Dim objButtons = objForm.Controls.OfType(Of Button)()
-                   If strFilename Is Nothing Then
-                       objButtons.First(Function(b) b.Text = "Cancel").PerformClick()
-                   Else
-                       objForm.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strFilename
-                       objButtons.First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
-                   End If
+                   If objMessages IsNot Nothing Then AnswerMessage(DialogResult.OK, objMessages)
+                   objForm.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = IO.Path.GetFileName(strFilename)
+                   objForm.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
                End Sub)
     End Sub
 
