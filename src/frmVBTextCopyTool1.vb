@@ -446,7 +446,12 @@ Public Class frmVBTextCopyTool1
         End If
 
         Try
-            Process.Start(strDir & Me.g_cnsDocumentFile)
+            ' Mono opens no document with Process.Start: on Linux, xdg-open is handed the file.
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                Process.Start("xdg-open", """" & strDir & Me.g_cnsDocumentFile & """")
+            Else
+                Process.Start(strDir & Me.g_cnsDocumentFile)
+            End If
         Catch ex As Exception
             MessageBox2.DialogShow(Me, _
                                     ex.Message, _
