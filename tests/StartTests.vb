@@ -28,4 +28,37 @@ Public Class StartTests
         Assert.Equal("最前面を解除(&T)", objForm.MNU_TOPMOST.Text)
         objForm.Close()
     End Sub
+
+    <Fact>
+    Public Sub WindowsStartOnScreenAndTheEditDialogComesBackWhereItWasClosed()
+        ClearSettings()
+        Global.VBTextCopyTool1.My.MySettings.Default.FormLocation1 = New Point(5000, 5000)
+        Global.VBTextCopyTool1.My.MySettings.Default.FormSize1 = New Size(600, 500)
+        Global.VBTextCopyTool1.My.MySettings.Default.Save()
+        Dim objForm As frmVBTextCopyTool1 = StartMainForm()
+        Dim objArea As Rectangle = Screen.PrimaryScreen.WorkingArea
+        Dim objBounds As New List(Of Rectangle)
+        Assert.True(objArea.Contains(objForm.Bounds))
+
+        OnDialog(Of dlgVBTextCopyTool1)(Sub(objDialog)
+                                            objBounds.Add(objDialog.Bounds)
+                                            objDialog.Bounds = New Rectangle(70, 80, 650, 350)
+                                            objDialog.BTN_CANCEL.PerformClick()
+                                        End Sub)
+        Rows(objForm)(0).CMS_UPDATE.PerformClick()
+        Dim objParent As Rectangle = objForm.Bounds
+        objForm.Close()
+
+        objForm = StartMainForm()
+        OnDialog(Of dlgVBTextCopyTool1)(Sub(objDialog)
+                                            objBounds.Add(objDialog.Bounds)
+                                            objDialog.BTN_CANCEL.PerformClick()
+                                        End Sub)
+        Rows(objForm)(0).CMS_UPDATE.PerformClick()
+
+        Assert.True(objArea.Contains(objBounds(0)))
+        Assert.InRange(objBounds(0).Left + objBounds(0).Width \ 2 - (objParent.Left + objParent.Width \ 2), -1, 1)
+        Assert.Equal(New Rectangle(70, 80, 650, 350), objBounds(1))
+        objForm.Close()
+    End Sub
 End Class
