@@ -26,7 +26,7 @@ Public Class MainFormTests
         SaveEntries("one", "shared text", "two", "other", "three", "shared text")
         Dim objForm As frmVBTextCopyTool1 = StartMainForm()
 
-        Using objCopy As Process = Process.Start(New ProcessStartInfo("xclip", "-selection clipboard") With {.UseShellExecute = False, .RedirectStandardInput = True})
+        Using objCopy As Process = Process.Start(New ProcessStartInfo("xsel", "--clipboard --input") With {.UseShellExecute = False, .RedirectStandardInput = True})
             objCopy.StandardInput.Write("shared text")
             objCopy.StandardInput.Close()
         End Using
