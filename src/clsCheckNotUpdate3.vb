@@ -30,7 +30,8 @@ Friend Class clsCheckNotUpdate3
     Private Sub g_objForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles g_objForm.FormClosing
         If g_blnFatalError = True OrElse g_blnNotUpdate = False Then Exit Sub
 
-        ' A Cancel button asks to close twice (its DialogResult, then its Close): a No answers both.
+        ' Under Mono a Cancel button asks to close twice (its DialogResult, then its Close): one No
+        ' answers both.
         If g_blnRefused = False Then
             If MessageBox2.DialogShow(g_objForm, "入力途中の内容は更新されませんがこのまま進めますか？", g_objForm.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
                 g_blnNotUpdate = False

@@ -6,8 +6,7 @@
 Friend Class clsOmitDoubleClick2
     Private g_blnShown As Boolean = False
     Private g_blnOmit As Boolean = False
-    Private g_intLastTick As Integer = 0
-    Private g_blnClicked As Boolean = False
+    Private g_objLastClick As Date = Date.MinValue
 
     ''' <summary>
     ''' blnEnabled is handed back True: the callers act on their clicks only while it is True.
@@ -48,14 +47,11 @@ Friend Class clsOmitDoubleClick2
     ''' double-click time, only to the form being shown.
     ''' </summary>
     Friend Function CheckDoubleClick(ByVal blnCancel As Boolean) As Boolean
-        Dim intNow As Integer = Environment.TickCount
-
         If g_blnShown = False OrElse g_blnOmit = True Then Return True
-        If blnCancel = False AndAlso g_blnClicked = True AndAlso _
-           (intNow - g_intLastTick) < SystemInformation.DoubleClickTime Then Return True
+        If blnCancel = False AndAlso _
+           (Date.UtcNow - g_objLastClick).TotalMilliseconds < SystemInformation.DoubleClickTime Then Return True
 
-        g_intLastTick = intNow
-        g_blnClicked = True
+        g_objLastClick = Date.UtcNow
         Return False
     End Function
 End Class

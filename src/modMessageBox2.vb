@@ -41,13 +41,15 @@ Module modMessageBox2
         End Select
 
         Dim objButtons() As Button = {objDialog.Button1, objDialog.Button2, objDialog.Button3}
+        ' Under Mono a flow panel that sizes itself keeps its shown buttons on one line only
+        ' without wrapping.
+        CType(objButtons(0).Parent, FlowLayoutPanel).WrapContents = False
         For intCount As Integer = 0 To objButtons.GetUpperBound(0)
             If intCount <= strText.GetUpperBound(0) Then
                 objButtons(intCount).Text = strText(intCount)
                 objButtons(intCount).Tag = intResult(intCount)
                 objButtons(intCount).Visible = True
             Else
-                objButtons(intCount).Tag = Nothing
                 objButtons(intCount).Visible = False
             End If
         Next
@@ -104,6 +106,8 @@ Module modMessageBox2
         Dim intHeight As Integer = objText.Height + objDialog.Height - objTextBox.ClientSize.Height + SystemInformation.HorizontalScrollBarHeight
 
         With objDialog
+            ' The size is set here, so the form no longer sizes itself to its controls.
+            .AutoSize = False
             .Size = New Size(Math.Max(.MinimumSize.Width, Math.Min(.MaximumSize.Width, intWidth)), _
                              Math.Max(.MinimumSize.Height, Math.Min(.MaximumSize.Height, intHeight)))
         End With

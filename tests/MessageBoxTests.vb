@@ -58,6 +58,7 @@ Public Class MessageBoxTests
         Dim objMessageBox As New clsMessageBox2()
         Dim objTypes As New List(Of Type)
         Dim strText As String = Nothing
+        Dim blnNoShown As Boolean
         For Each strMessage As String In {New String("x"c, 300), New String("x"c, 301)}
             OnDialog(Of Form)(Sub(objBox)
                                   objTypes.Add(objBox.GetType())
@@ -69,6 +70,7 @@ Public Class MessageBoxTests
         objMessageBox.prpUseDetailForm = True
         OnDialog(Of dlgMessageBox2D)(Sub(objBox)
                                          strText = objBox.TXT_MSG.Text
+                                         blnNoShown = objBox.ClientRectangle.Contains(objBox.RectangleToClient(objBox.Button2.RectangleToScreen(objBox.Button2.ClientRectangle)))
                                          objBox.Button2.PerformClick()
                                      End Sub)
         Assert.Equal(DialogResult.No, objMessageBox.DialogShow("short", "title", MessageBoxButtons.YesNo))
@@ -79,6 +81,7 @@ Public Class MessageBoxTests
 
         Assert.Equal({GetType(dlgMessageBox2), GetType(dlgMessageBox2D)}, objTypes)
         Assert.Equal("short", strText)
+        Assert.True(blnNoShown)
     End Sub
 
     <Fact>
