@@ -20,14 +20,18 @@ Friend Module UiHelper
     End Sub
 
     ''' <summary>
-    ''' Starts the main form from the saved settings, as My.Application does on a start.
+    ''' Starts the main form from the saved settings through My.Application's OnCreateMainForm, as
+    ''' the program does.
     ''' </summary>
     Friend Function StartMainForm() As frmVBTextCopyTool1
         ' Answers that an earlier test left waiting are dropped.
         g_objWaiting.ForEach(Sub(objTimer) objTimer.Dispose())
         g_objWaiting.Clear()
         Global.VBTextCopyTool1.My.MySettings.Default.Reload()
-        Dim objForm As New frmVBTextCopyTool1
+        Dim objApplication As Object = Global.VBTextCopyTool1.My.MyProject.Application
+        Dim intFlags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        objApplication.GetType().GetMethod("OnCreateMainForm", intFlags).Invoke(objApplication, Nothing)
+        Dim objForm As frmVBTextCopyTool1 = CType(objApplication.GetType().GetProperty("MainForm", intFlags).GetValue(objApplication), frmVBTextCopyTool1)
         objForm.Show()
         Pump()
         Return objForm
