@@ -221,9 +221,9 @@ Friend Class dlgVBTextCopyTool1
 
     Private Sub GP_OK_Click()
         ' Concatenating with String.Empty turns a Nothing Text into "", so the Length checks that
-        ' follow cannot fail on it.
+        ' follow cannot fail on it. A bare LF, as Mono's text box gives for Enter, becomes CRLF.
         Dim strTitle As String = (String.Empty & TXT_TITLE.Text).ToString()
-        Dim strBody As String = (String.Empty & TXT_BODY.Text).ToString()
+        Dim strBody As String = (String.Empty & TXT_BODY.Text).Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
         If Not FP_CheckForm(strTitle, strBody) Then
         Else
             g_tblCopyMethod(g_IX).Title = strTitle

@@ -694,7 +694,7 @@ Public Class frmVBTextCopyTool1
             Select Case .prpReturnValue
                 Case 1
                     '通常の登録処理
-                    Call Me.GP_ShowFormSUB(intIx)
+                    Call Me.GP_ShowForm()
 
                     ' If the edited row is the one on the clipboard, the clipboard is cleared
                     ' because it may no longer match the row.

@@ -15,6 +15,7 @@ Public Class EditTests
         Assert.Equal("テキストコピーツール(テキストの登録：No.2)", strCaption)
         Assert.Equal("greeting", Rows(objForm)(1).LBL_TITLE.Text)
         Assert.True(Rows(objForm)(1).BTN_COPY.Visible)
+        Assert.True(objForm.MNU_EXPORT.Visible)
         Assert.Equal("hello" & vbCrLf & "world", objForm.ToolTip1.GetToolTip(Rows(objForm)(1).LBL_TITLE))
         objForm.Close()
     End Sub
@@ -54,7 +55,7 @@ Public Class EditTests
                                             Pump()
                                             blnOpenAfterNo = objDialog.Visible
                                             objDialog.TXT_TITLE.Text = ""
-                                            objDialog.TXT_BODY.Text = "first line" & vbCrLf & "second line"
+                                            objDialog.TXT_BODY.Text = "first line" & vbLf & "second line"
                                             objDialog.BTN_OK.PerformClick()
                                         End Sub)
         Rows(objForm)(1).CMS_UPDATE.PerformClick()
@@ -67,6 +68,7 @@ Public Class EditTests
         Assert.Contains("入力途中の内容は更新されません", objMessages(3))
         Assert.True(blnOpenAfterNo)
         Assert.Equal("first line", Rows(objForm)(1).LBL_TITLE.Text)
+        Assert.Equal("first line" & vbCrLf & "second line", g_tblCopyMethod(1).Body)
         objForm.Close()
     End Sub
 End Class

@@ -10,6 +10,11 @@ Public Class ExportImportTests
         Dim objForm As frmVBTextCopyTool1 = StartMainForm()
         Dim objMessages As New List(Of String)
         Dim strFile As String = NewFile()
+        OnDialog(Of dlgVBTextCopyTool1)(Sub(objDialog)
+                                            objDialog.TXT_BODY.Text = "abc" & vbLf & "def"
+                                            objDialog.BTN_OK.PerformClick()
+                                        End Sub)
+        Rows(objForm)(3).CMS_UPDATE.PerformClick()
 
         Assert.True(objForm.MNU_EXPORT.Visible)
         AnswerFileDialog(strFile, objMessages)
@@ -22,6 +27,7 @@ Public Class ExportImportTests
         Assert.Equal("first" & vbTab & "a\tb\nc", strLines(1))
         Assert.Equal("", strLines(2))
         Assert.Equal("third" & vbTab & "plain", strLines(3))
+        Assert.Equal("abc" & vbTab & "abc\ndef", strLines(4))
         objForm.Close()
     End Sub
 
