@@ -41,9 +41,10 @@ Module modMessageBox2
         End Select
 
         Dim objButtons() As Button = {objDialog.Button1, objDialog.Button2, objDialog.Button3}
+        Dim objFlow As FlowLayoutPanel = CType(objButtons(0).Parent, FlowLayoutPanel)
         ' Under Mono a flow panel that sizes itself keeps its shown buttons on one line only
         ' without wrapping.
-        CType(objButtons(0).Parent, FlowLayoutPanel).WrapContents = False
+        objFlow.WrapContents = False
         For intCount As Integer = 0 To objButtons.GetUpperBound(0)
             If intCount <= strText.GetUpperBound(0) Then
                 objButtons(intCount).Text = strText(intCount)
@@ -53,6 +54,10 @@ Module modMessageBox2
                 objButtons(intCount).Visible = False
             End If
         Next
+        ' Under Mono the buttons come out wider than designed: the flow panel is let grow and the
+        ' panel around it is kept wide enough to show them whole.
+        objFlow.MaximumSize = Size.Empty
+        objFlow.Parent.MinimumSize = New Size(objFlow.PreferredSize.Width + objFlow.Margin.Horizontal, objFlow.Parent.MinimumSize.Height)
     End Sub
 
     ''' <summary>

@@ -3,6 +3,11 @@ Public Class MessageBoxTests
         Return New Point(objBounds.Left + objBounds.Width \ 2, objBounds.Top + objBounds.Height \ 2)
     End Function
 
+    Private Shared Function ShownWhole(ByVal objBox As Form, ByVal objButton As Button) As Boolean
+        Return objButton.Parent.ClientRectangle.Contains(objButton.Bounds) AndAlso
+               objBox.ClientRectangle.Contains(objBox.RectangleToClient(objButton.RectangleToScreen(objButton.ClientRectangle)))
+    End Function
+
     <Fact>
     Public Sub DialogShowCentresOnTheOwnerFollowsTheArgumentsAndReturnsThePressedButton()
         Dim objOwner As New Form With {.StartPosition = FormStartPosition.Manual, .Bounds = New Rectangle(40, 60, 500, 400)}
@@ -38,16 +43,19 @@ Public Class MessageBoxTests
 
         For Each objSet In objSets
             Dim intShown As Integer
+            Dim intWhole As Integer
             Dim blnCentred As Boolean
             OnDialog(Of dlgMessageBox2)(Sub(objBox)
                                             Dim objButtons() As Button = {objBox.Button1, objBox.Button2, objBox.Button3}
                                             intShown = objButtons.Count(Function(b) b.Visible)
+                                            intWhole = objButtons.Count(Function(b) b.Visible AndAlso ShownWhole(objBox, b))
                                             blnCentred = (Centre(objBox.Bounds) = Centre(Screen.PrimaryScreen.WorkingArea))
                                             objButtons(intShown - 1).PerformClick()
                                         End Sub)
             Dim intResult As DialogResult = objMessageBox.DialogShow("message", "title", objSet.Key, MessageBoxIcon.None)
 
             Assert.Equal(objSet.Value.Length, intShown)
+            Assert.Equal(intShown, intWhole)
             Assert.Equal(objSet.Value.Last(), intResult)
             Assert.True(blnCentred)
         Next
@@ -58,7 +66,7 @@ Public Class MessageBoxTests
         Dim objMessageBox As New clsMessageBox2()
         Dim objTypes As New List(Of Type)
         Dim strText As String = Nothing
-        Dim blnNoShown As Boolean
+        Dim blnAllShown As Boolean
         For Each strMessage As String In {New String("x"c, 300), New String("x"c, 301)}
             OnDialog(Of Form)(Sub(objBox)
                                   objTypes.Add(objBox.GetType())
@@ -70,10 +78,10 @@ Public Class MessageBoxTests
         objMessageBox.prpUseDetailForm = True
         OnDialog(Of dlgMessageBox2D)(Sub(objBox)
                                          strText = objBox.TXT_MSG.Text
-                                         blnNoShown = objBox.ClientRectangle.Contains(objBox.RectangleToClient(objBox.Button2.RectangleToScreen(objBox.Button2.ClientRectangle)))
+                                         blnAllShown = {objBox.Button1, objBox.Button2, objBox.Button3}.All(Function(b) ShownWhole(objBox, b))
                                          objBox.Button2.PerformClick()
                                      End Sub)
-        Assert.Equal(DialogResult.No, objMessageBox.DialogShow("short", "title", MessageBoxButtons.YesNo))
+        Assert.Equal(DialogResult.No, objMessageBox.DialogShow("short", "title", MessageBoxButtons.YesNoCancel))
         objMessageBox.prpUseDetailForm = False
         objMessageBox.prpDetailFormLimitCharCnt = 3
         OnDialog(Of dlgMessageBox2D)(Sub(objBox) objBox.Button1.PerformClick())
@@ -81,7 +89,7 @@ Public Class MessageBoxTests
 
         Assert.Equal({GetType(dlgMessageBox2), GetType(dlgMessageBox2D)}, objTypes)
         Assert.Equal("short", strText)
-        Assert.True(blnNoShown)
+        Assert.True(blnAllShown)
     End Sub
 
     <Fact>
