@@ -182,16 +182,6 @@ Public Class frmVBTextCopyTool1
             ' Concatenating with "" turns a Nothing setting into an empty string.
             Me.g_strImportExportDir = "" & .ImportExportDir
 
-            ' Zero means no value was saved. The setter throws when the distance does not fit the
-            ' current size, and the designer value is kept then.
-            If .SplitterDistance <> 0 Then
-                Try
-                    Me.SplitContainer1.SplitterDistance = .SplitterDistance
-                Catch ex As Exception
-                End Try
-
-            End If
-
         End With
 
         ' There is one user control per table slot, with the same bounds as g_tblCopyMethod.
@@ -221,6 +211,17 @@ Public Class frmVBTextCopyTool1
         With Me.STS_GUIDE
             .Text = .Text & " (Ver" & My.Application.Info.Version.ToString() & ")"
         End With
+
+        ' Zero means no value was saved. The setter throws when the distance does not fit the
+        ' current size, and the designer value is kept then. It is set after the status text,
+        ' whose new height under Mono would rescale a distance set before it.
+        If clp.SplitterDistance <> 0 Then
+            Try
+                Me.SplitContainer1.SplitterDistance = clp.SplitterDistance
+            Catch ex As Exception
+            End Try
+
+        End If
 
     End Sub
 
