@@ -65,7 +65,7 @@ Friend Class dlgVBTextCopyTool1_Max
         Dim intIdx As Int32
         Dim intDelRecCount As Int32
         If intRow = g_intOldItemMax Then
-            Call MessageBox2.DialogShow(Me, "値が変更されていません。", "テキストコピーツール", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Call MessageBox2.DialogShow(Me, "値が変更されていません。", "テキストコピーツール", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             Exit Sub
         End If
         ' g_intNewItemMax still equals the old maximum here, so this branch means the count is

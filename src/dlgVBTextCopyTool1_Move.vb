@@ -77,13 +77,13 @@ Friend Class dlgVBTextCopyTool1_Move
         ' A same slot, an empty source or an occupied destination each show a message and keep the
         ' dialog open with nothing moved.
         If intFrom = intTo Then
-            Call MessageBox2.DialogShow(Me, "移動元／移動先が同じです。", "テキストコピーツール", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Call MessageBox2.DialogShow(Me, "移動元／移動先が同じです。", "テキストコピーツール", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             Exit Sub
         ElseIf g_tblCopyMethod(intFrom).Title.ToString.Length = 0 Then
-            Call MessageBox2.DialogShow(Me, "移動元に内容が登録されていません。", "テキストコピーツール", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Call MessageBox2.DialogShow(Me, "移動元に内容が登録されていません。", "テキストコピーツール", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             Exit Sub
         ElseIf g_tblCopyMethod(intTo).Title.ToString.Length <> 0 Then
-            Call MessageBox2.DialogShow(Me, "移動先に内容が登録されています。", "テキストコピーツール", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Call MessageBox2.DialogShow(Me, "移動先に内容が登録されています。", "テキストコピーツール", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             Exit Sub
         End If
         ' Copy before clearing the source; clearing first would lose the item.

@@ -36,7 +36,7 @@ Public Class DialogTests
                                                  For Each intMove As Integer() In {({1, 1}), ({2, 4}), ({1, 3})}
                                                      objDialog.NUD_FROM.Value = intMove(0)
                                                      objDialog.NUD_TO.Value = intMove(1)
-                                                     AnswerMessage(DialogResult.Yes, objMessages)
+                                                     AnswerMessage(DialogResult.OK, objMessages)
                                                      objDialog.BTN_OK.PerformClick()
                                                      Pump()
                                                  Next
@@ -79,7 +79,7 @@ Public Class DialogTests
         Dim objMessages As New List(Of String)
 
         OnDialog(Of dlgVBTextCopyTool1_Max)(Sub(objDialog)
-                                                AnswerMessage(DialogResult.Yes, objMessages)
+                                                AnswerMessage(DialogResult.OK, objMessages)
                                                 objDialog.BTN_OK.PerformClick()
                                                 Pump()
                                                 objDialog.NUD_MAX.Value = 10
