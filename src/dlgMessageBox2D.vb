@@ -86,16 +86,16 @@ Friend Class dlgMessageBox2D
             Exit Sub
         End If
 
-        Dim v As String
-        v = "[" & Me.Text & "]"
-        v &= vbCrLf & vbCrLf & g_strMessage
+        Dim strTemp As String
+        strTemp = "[" & Me.Text & "]"
+        strTemp &= vbCrLf & vbCrLf & g_strMessage
         ' A line break is added only when missing. For title "T" and message "abc" this copies
         ' "[T]", a blank line, then "abc" and one line break. An empty message already ends with a
         ' line break, so nothing is added.
-        If v.EndsWith(vbCrLf) = False Then
-            v &= vbCrLf
+        If strTemp.EndsWith(vbCrLf) = False Then
+            strTemp &= vbCrLf
         End If
-        Clipboard.SetText(v)
+        Clipboard.SetText(strTemp)
     End Sub
 
     '----[プロパティ]-------------------------------------------------------------------------------------------------

@@ -71,24 +71,24 @@ Friend Class dlgVBTextCopyTool1
         '------------------------------------------------------------------
         '   無効のメニュー設定
         '------------------------------------------------------------------
-        Dim enalableRowIns As Boolean = False
-        Dim enalableRowDel As Boolean = False
+        Dim enableRowIns As Boolean = False
+        Dim enableRowDel As Boolean = False
         ' Insert is offered when any slot from g_IX onward has a title. Delete is offered only
         ' when a slot after g_IX has one. For example, with g_IX = 2 and only slot 2 titled,
         ' Insert is shown and Delete is hidden.
         For ix As Integer = g_IX To g_intItemMax
             If g_tblCopyMethod(ix).Title.Length() <> 0 Then
-                enalableRowIns = True
+                enableRowIns = True
                 If ix > g_IX Then
-                    enalableRowDel = True
+                    enableRowDel = True
                     Exit For
                 End If
             End If
         Next
         '       No.挿入
-        MNU_ROW_INS.Visible = enalableRowIns
+        MNU_ROW_INS.Visible = enableRowIns
         '       No.削除
-        MNU_ROW_DEL.Visible = enalableRowDel
+        MNU_ROW_DEL.Visible = enableRowDel
     End Sub
 
     '********************************************************************************
@@ -298,7 +298,7 @@ Friend Class dlgVBTextCopyTool1
         Return True  '   正常
     End Function
 
-    Private Function FP_EditTitleFormBody(ByVal strBody As String) As String
+    Private Function FP_EditTitleFromBody(ByVal strBody As String) As String
         Dim strTitle As String
         Dim intPos As Integer = strBody.IndexOf(vbCrLf)
         If intPos < 0 Then

@@ -25,7 +25,7 @@ Public Class frmVBTextCopyTool1
 
     Private g_blnUseCheckDoubleClick As Boolean = False
     Private g_swFormTopMost As Boolean = False
-    Private g_cnsDefaultGuide As String = g_cnsDefaultGuide1
+    Private g_strDefaultGuide As String = g_cnsDefaultGuide1
     Private g_IdxCopied As Integer = -1
     Private g_swUseTimer As Boolean = False
     Private g_intItemMax As Integer = g_cnsDefaultItemMax
@@ -115,7 +115,7 @@ Public Class frmVBTextCopyTool1
 
     Private Sub Form_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
-        Dim clp As My.MySettings
+        Dim objSettings As My.MySettings
         Dim intY As Integer
         Dim intRecCount As Integer
         Dim ucrTmp As ucnVBTextCopyTool1
@@ -134,8 +134,8 @@ Public Class frmVBTextCopyTool1
         intRecCount = 0
 
         '設定値取得
-        clp = My.Settings
-        With clp
+        objSettings = My.Settings
+        With objSettings
             ' Upgrade pulls values saved under an earlier application version. The flag is cleared
             ' so this happens once.
             If .UpdateRequired = True Then
@@ -215,9 +215,9 @@ Public Class frmVBTextCopyTool1
         ' Zero means no value was saved. The setter throws when the distance does not fit the
         ' current size, and the designer value is kept then. It is set after the status text,
         ' whose new height under Mono would rescale a distance set before it.
-        If clp.SplitterDistance <> 0 Then
+        If objSettings.SplitterDistance <> 0 Then
             Try
-                Me.SplitContainer1.SplitterDistance = clp.SplitterDistance
+                Me.SplitContainer1.SplitterDistance = objSettings.SplitterDistance
             Catch ex As Exception
             End Try
 
@@ -652,7 +652,7 @@ Public Class frmVBTextCopyTool1
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
         Me.Timer1.Stop()
         Me.g_swUseTimer = False
-        Me.STS_GUIDE.Text = Me.g_cnsDefaultGuide
+        Me.STS_GUIDE.Text = Me.g_strDefaultGuide
         Me.StatusStrip1.Refresh()
         Application.DoEvents()
     End Sub
@@ -866,14 +866,14 @@ Public Class frmVBTextCopyTool1
         Next
 
         If swFind = True Then
-            Me.g_cnsDefaultGuide = g_cnsDefaultGuide2
+            Me.g_strDefaultGuide = g_cnsDefaultGuide2
         Else
-            Me.g_cnsDefaultGuide = g_cnsDefaultGuide1
+            Me.g_strDefaultGuide = g_cnsDefaultGuide1
         End If
 
         ' The default guide is not written while a timed message is showing.
         If Me.g_swUseTimer = False Then
-            Me.STS_GUIDE.Text = Me.g_cnsDefaultGuide
+            Me.STS_GUIDE.Text = Me.g_strDefaultGuide
         End If
     End Sub
 

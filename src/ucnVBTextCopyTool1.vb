@@ -3,24 +3,24 @@ Imports Microsoft.VisualBasic.ControlChars
 Imports System.Drawing.Printing
 Public Delegate Sub cbEventHandler(ByVal sender As Object, ByVal ev As ClipboardEventArgs)
 Friend Class ucnVBTextCopyTool1
-    Private g_strIndex As Integer = -1
+    Private g_intIndex As Integer = -1
     Private g_blnModeCopy As Boolean = False
     Public Sub New(intIndex As Integer)
         MyBase.New()
         Call Me.InitializeComponent()
-        g_strIndex = intIndex
+        g_intIndex = intIndex
         ' The index is zero-based but shown one-based with at least two digits, so 0 shows "01"
         ' and 99 shows "100".
         Me.LBL_LABEL.Text = (intIndex + 1).ToString("00")
     End Sub
     Private Sub BTN_COPY_Click(sender As System.Object, e As System.EventArgs) Handles BTN_COPY.Click
-        Call g_frmVBTextCopyTool1.SetCopy(g_strIndex)
+        Call g_frmVBTextCopyTool1.SetCopy(g_intIndex)
     End Sub
     Private Sub CMS_UPDATE_Click(sender As System.Object, e As System.EventArgs) Handles CMS_UPDATE.Click
-        Call g_frmVBTextCopyTool1.EntryText(g_strIndex)
+        Call g_frmVBTextCopyTool1.EntryText(g_intIndex)
     End Sub
     Private Sub LBL_TITLE_DoubleClick(sender As System.Object, e As System.EventArgs) Handles LBL_TITLE.DoubleClick
-        Call g_frmVBTextCopyTool1.EntryText(g_strIndex)
+        Call g_frmVBTextCopyTool1.EntryText(g_intIndex)
     End Sub
     ''' <summary>
     ''' 色情報の変更
