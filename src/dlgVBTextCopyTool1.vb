@@ -22,11 +22,9 @@ Friend Class dlgVBTextCopyTool1
             '==========================================================================
             ' DPI対応
             GP_AdjustFormSizeByDpi(Me)
-            Dim objSettings As My.MySettings = My.Settings
             ' The position and size saved in FormClosed are passed here together with the parent
             ' form.
-            GP_FormAdjustLocationSize2(Me, objParentForm, objSettings.FormLocation2, objSettings.FormSize2, Me.Size)
-            objSettings = Nothing
+            GP_FormAdjustLocationSize2(Me, objParentForm, My.Settings.FormLocation2, My.Settings.FormSize2, Me.Size)
         End If
     End Sub
 
@@ -39,9 +37,8 @@ Friend Class dlgVBTextCopyTool1
     '*  [注意事項]     
     '********************************************************************************
     Private Sub Form_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        Dim objSettings As My.MySettings = My.Settings
-        objSettings.FormLocation2 = Me.Location
-        objSettings.FormSize2 = Me.Size
+        My.Settings.FormLocation2 = Me.Location
+        My.Settings.FormSize2 = Me.Size
     End Sub
 
     Private g_objOmitDoubleClick As clsOmitDoubleClick2
@@ -222,7 +219,7 @@ Friend Class dlgVBTextCopyTool1
     Private Sub GP_OK_Click()
         ' Concatenating with String.Empty turns a Nothing Text into "", so the Length checks that
         ' follow cannot fail on it. A bare LF, as Mono's text box gives for Enter, becomes CRLF.
-        Dim strTitle As String = (String.Empty & TXT_TITLE.Text).ToString()
+        Dim strTitle As String = String.Empty & TXT_TITLE.Text
         Dim strBody As String = (String.Empty & TXT_BODY.Text).Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
         If Not FP_CheckForm(strTitle, strBody) Then
         Else

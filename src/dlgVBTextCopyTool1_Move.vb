@@ -79,10 +79,10 @@ Friend Class dlgVBTextCopyTool1_Move
         If intFrom = intTo Then
             Call MessageBox2.DialogShow(Me, "移動元／移動先が同じです。", "テキストコピーツール", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             Exit Sub
-        ElseIf g_tblCopyMethod(intFrom).Title.ToString.Length = 0 Then
+        ElseIf g_tblCopyMethod(intFrom).Title.Length = 0 Then
             Call MessageBox2.DialogShow(Me, "移動元に内容が登録されていません。", "テキストコピーツール", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             Exit Sub
-        ElseIf g_tblCopyMethod(intTo).Title.ToString.Length <> 0 Then
+        ElseIf g_tblCopyMethod(intTo).Title.Length <> 0 Then
             Call MessageBox2.DialogShow(Me, "移動先に内容が登録されています。", "テキストコピーツール", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             Exit Sub
         End If

@@ -118,7 +118,6 @@ Public Class frmVBTextCopyTool1
         Dim objSettings As My.MySettings
         Dim intY As Integer
         Dim intRecCount As Integer
-        Dim ucrTmp As ucnVBTextCopyTool1
         Dim strTitle As String
 
         ' These menus stay hidden until there is content. Import appears in Form_Shown, Export
@@ -266,7 +265,7 @@ Public Class frmVBTextCopyTool1
             With objChangeMax
                 .prpItemMax = Me.g_intItemMax
 
-                Call .ShowDialog(CType(Me, Windows.Forms.IWin32Window))
+                Call .ShowDialog(Me)
 
                 If .prpUpdate = True Then
                     Me.g_intItemMax = .prpItemMax
@@ -295,7 +294,7 @@ Public Class frmVBTextCopyTool1
         Do
             Using objMove As New dlgVBTextCopyTool1_Move(Me.g_intItemMax)
                 With objMove
-                    Call .ShowDialog(CType(Me, Windows.Forms.IWin32Window))
+                    Call .ShowDialog(Me)
 
                     If .prpUpdate = True Then
                         Call Me.GP_ShowForm()
@@ -364,7 +363,7 @@ Public Class frmVBTextCopyTool1
                 .OverwritePrompt = True
 
 
-                If .ShowDialog(CType(Me, Windows.Forms.IWin32Window)) = Windows.Forms.DialogResult.OK Then
+                If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                     strFilename = .FileName
                 Else
                     Exit Sub
@@ -449,9 +448,9 @@ Public Class frmVBTextCopyTool1
         Try
             ' Mono opens no document with Process.Start: on Linux, xdg-open is handed the file.
             If Environment.OSVersion.Platform = PlatformID.Unix Then
-                Process.Start("xdg-open", """" & strDir & Me.g_cnsDocumentFile & """")
+                Process.Start("xdg-open", """" & strDir & g_cnsDocumentFile & """")
             Else
-                Process.Start(strDir & Me.g_cnsDocumentFile)
+                Process.Start(strDir & g_cnsDocumentFile)
             End If
         Catch ex As Exception
             MessageBox2.DialogShow(Me, _
@@ -516,7 +515,7 @@ Public Class frmVBTextCopyTool1
                 .Multiselect = False
 
                 ' After the dialog closes, the form is repainted before the file is read.
-                Dim objResult As System.Windows.Forms.DialogResult = .ShowDialog(CType(Me.TopLevelControl, IWin32Window))
+                Dim objResult As System.Windows.Forms.DialogResult = .ShowDialog(Me.TopLevelControl)
 
                 Me.TopLevelControl.Refresh()
                 Application.DoEvents()
@@ -578,7 +577,7 @@ Public Class frmVBTextCopyTool1
                             tblMethod(intCount).Title = strTitle
                             ' This reverses the export escaping in the opposite order: \n first,
                             ' then \t.
-                            tblMethod(intCount).Body = strData.Replace(Me.g_cnsExpRepCharCrLf, vbCrLf).Replace(Me.g_cnsExpRepCharTab, vbTab)
+                            tblMethod(intCount).Body = strData.Replace(g_cnsExpRepCharCrLf, vbCrLf).Replace(g_cnsExpRepCharTab, vbTab)
                             intCount += 1
                             ' Lines beyond the table size are ignored. A shorter file leaves the
                             ' remaining slots empty.
@@ -609,7 +608,7 @@ Public Class frmVBTextCopyTool1
             Exit Sub
         End Try
 
-        g_tblCopyMethod = CType(tblMethod.Clone, g_typCopyMethod())
+        g_tblCopyMethod = tblMethod
 
         Call GP_ShowForm()
         Call GP_ShowClipboardText()
@@ -689,7 +688,7 @@ Public Class frmVBTextCopyTool1
         With Me.g_objTourokuForm
             .prpIX = intIx
             .prpItemMax = Me.g_intItemMax
-            Call .ShowDialog(CType(Me, Windows.Forms.IWin32Window))
+            Call .ShowDialog(Me)
 
             ' Any other return value changes nothing.
             Select Case .prpReturnValue
@@ -730,7 +729,7 @@ Public Class frmVBTextCopyTool1
         Next
 
         ' Export is offered only when at least one entry has a title.
-        Me.MNU_EXPORT.Visible = CBool(IIf(intRecCount <> 0, True, False))
+        Me.MNU_EXPORT.Visible = (intRecCount <> 0)
     End Sub
 
     Private Sub GP_ShowFormSUB(ByVal intIx As Integer)
@@ -740,7 +739,7 @@ Public Class frmVBTextCopyTool1
             If g_tblCopyMethod(intIx).Title.Length <> 0 Then
                 Me.ToolTip1.SetToolTip(.prpLabel, g_tblCopyMethod(intIx).Body)
             Else
-                Me.ToolTip1.SetToolTip(.prpLabel, Me.g_cnsDefaultToolTip)
+                Me.ToolTip1.SetToolTip(.prpLabel, g_cnsDefaultToolTip)
             End If
         End With
     End Sub

@@ -1,6 +1,4 @@
 Option Explicit On
-Imports Microsoft.VisualBasic.ControlChars
-Imports System.Drawing.Printing
 Public Delegate Sub cbEventHandler(ByVal sender As Object, ByVal ev As ClipboardEventArgs)
 Friend Class ucnVBTextCopyTool1
     Private g_intIndex As Integer = -1
